@@ -1,0 +1,16 @@
+Public Class MainWindowTests
+    <Fact>
+    Public Sub ShowsClockAndTipForWizardButton()
+        Dim shown As TimeSpan = Now.TimeOfDay - TimeSpan.FromSeconds(1)
+        Using main As New frmTC_Manager
+            main.Show()
+            WaitFor(Function() main.Visible)
+            Assert.InRange(CDate(main.sbpTime.Text).TimeOfDay, shown, Now.TimeOfDay)
+
+            Raise(main.btnAutoSet, "OnMouseEnter")
+            Assert.Equal("智能PPPoE设置", main.sbpTips.Text)
+            Raise(main.btnAutoSet, "OnMouseLeave")
+            Assert.Equal("", main.sbpTips.Text)
+        End Using
+    End Sub
+End Class
