@@ -74,7 +74,7 @@ Public Class frmAutoSet
         End If
     End Function
 
-    Private Sub txtLoginUser_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtLoginUser_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLoginUser.KeyPress
         validChar(e)
         ' Backspace always gets through the length limit, so a full field can still be shortened.
         If txtLoginUser.Text.Length >= 16 And Not e.KeyChar = ControlChars.Back Then
@@ -150,8 +150,9 @@ Public Class frmAutoSet
     Private Sub txtIdletime_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIdletime.KeyPress
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or _
             e.KeyChar = ControlChars.Back Then
-            ' The check runs on the text already entered, before the pressed key is added.
-            If txtIdletime.Text <> "" AndAlso CInt(txtIdletime.Text) > 65535 Then
+            ' The check runs on the text as it would be with the pressed digit in place; Backspace
+            ' always passes.
+            If e.KeyChar <> ControlChars.Back AndAlso CInt(txtIdletime.Text.Remove(txtIdletime.SelectionStart, txtIdletime.SelectionLength).Insert(txtIdletime.SelectionStart, e.KeyChar)) > 65535 Then
                 MsgBox("只能输入大于0，小于65535的整数。", MsgBoxStyle.OKOnly, "提示")
                 e.Handled = True
             End If

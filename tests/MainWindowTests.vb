@@ -13,4 +13,23 @@ Public Class MainWindowTests
             Assert.Equal("", main.sbpTips.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AboutShowsVersion()
+        Using main As New frmTC_Manager
+            main.Show()
+            Act(Sub() main.btnAbout.PerformClick())
+            Assert.Equal("关于 TRENDCHIP Management Tool", ExpectBox("v" & Application.ProductVersion))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ForumLinkOpensExplorerAndClosingClearsArpCache()
+        Dim main As New frmTC_Manager
+        main.Show()
+        Raise(main.picForum, "OnClick")
+        ExpectStubCall("explorer http://www.forum.example/")
+        Act(Sub() main.Close())
+        ExpectStubCall("arp -d")
+    End Sub
 End Class
