@@ -61,7 +61,7 @@ Public Class frmTelnet
         Buffer = New [Byte](1024) {}
         Try
             Me.Enabled = False
-            txtPrompt.Text = "正在连接到 " & routerIP & " ..." & vbCrLf
+            setPrompt("正在连接到 " & routerIP & " ..." & vbCrLf)
             logSocket.Connect(ipEndPoint)
             ' if we did not get connection -> socket Connected is false...
 
@@ -71,7 +71,7 @@ Public Class frmTelnet
                 Exit Sub
             End If
             ' Connected!
-            txtPrompt.Text &= "已连接。" & vbCrLf
+            setPrompt(txtPrompt.Text & "已连接。" & vbCrLf)
 
             ' Receive returns whatever has arrived so far, so the fixed sleep gives the modem time
             ' to send its prompt.
@@ -99,10 +99,10 @@ Public Class frmTelnet
 
                 If reply.IndexOf("Copyright") > 0 Then
                     ' success!
-                    txtPrompt.Text &= "登陆成功！" & vbCrLf
+                    setPrompt(txtPrompt.Text & "登陆成功！" & vbCrLf)
 
                 ElseIf reply.IndexOf("Password:") > 0 Then
-                    txtPrompt.Text &= "登陆失败！" & vbCrLf
+                    setPrompt(txtPrompt.Text & "登陆失败！" & vbCrLf)
                     MsgBox("登陆失败，请检查modem登陆账号与密码！", vbExclamation + vbOKOnly, "错误")
                     logSocket.Close()
                     btnFinish.Text = "退出(&X)"
@@ -167,7 +167,7 @@ Public Class frmTelnet
 
                     ' A mismatch is only reported; the remaining commands are still sent.
                     If reply.IndexOf(pause) <= 0 Then
-                        txtPrompt.Text &= "项目设置失败！" & vbCrLf
+                        setPrompt(txtPrompt.Text & "项目设置失败！" & vbCrLf)
                     End If
 
                     ' Cleared so a following command without a marker gets the short wait and no
@@ -200,13 +200,13 @@ Public Class frmTelnet
 
                 If reply.IndexOf(">") > 0 Then
                     logSocket.Send(System.Text.Encoding.ASCII.GetBytes(command & vbCrLf))
-                    txtPrompt.Text &= "正在重启Modem，请稍等……" & vbCrLf
+                    setPrompt(txtPrompt.Text & "正在重启Modem，请稍等……" & vbCrLf)
                 End If
 
             End If
             ' close the socket and we're done...
             logSocket.Close()
-            txtPrompt.Text &= "已关闭连接。" & vbCrLf
+            setPrompt(txtPrompt.Text & "已关闭连接。" & vbCrLf)
 
             Shell("arp -d", AppWinStyle.Hide)
             MsgBox("恭喜！成功修改Modem设置！", vbOKOnly, "提醒")
@@ -224,6 +224,18 @@ Public Class frmTelnet
             Me.Enabled = True
 
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets the console text on the form's own thread, as Windows does when setModem's thread sets it;
+    ''' under Mono the text would otherwise change while the form draws it.
+    ''' </summary>
+    Private Sub setPrompt(ByVal text As String)
+        If txtPrompt.InvokeRequired Then
+            txtPrompt.Invoke(New Action(Of String)(AddressOf setPrompt), text)
+        Else
+            txtPrompt.Text = text
+        End If
     End Sub
 
     ''' <summary>
