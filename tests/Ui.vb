@@ -28,9 +28,16 @@ Public Module Ui
         Environment.SetEnvironmentVariable("STUBS_LOG", StubsLog)
     End Sub
 
-    ''' <summary>Waits until a stand-in in stubs/ has been called with this line.</summary>
+    Private stubCallsSeen As Integer
+
+    ''' <summary>Waits until a stand-in in stubs/ is called with this line, after the calls already expected.</summary>
     Public Sub ExpectStubCall(ByVal line As String)
-        WaitFor(Function() IO.File.ReadAllLines(StubsLog).Contains(line))
+        WaitFor(Function()
+                    Dim calls As String() = IO.File.ReadAllLines(StubsLog)
+                    Dim found As Integer = Array.IndexOf(calls, line, stubCallsSeen)
+                    If found >= 0 Then stubCallsSeen = found + 1
+                    Return found >= 0
+                End Function)
     End Sub
 
     ''' <summary>Runs the action with boxes answered on this thread's message loop.</summary>
