@@ -1,9 +1,9 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the forms under test: pumps their messages and answers every message box that opens
 ''' meanwhile, recording its caption and text.
 ''' </summary>
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Public Module Ui
     ''' <summary>The file the explorer and arp stand-ins in stubs/ append their calls to.</summary>
     Public ReadOnly StubsLog As String = IO.Path.GetTempFileName()
