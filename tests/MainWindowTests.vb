@@ -19,7 +19,7 @@ Public Class MainWindowTests
         Using main As New frmTC_Manager
             main.Show()
             Act(Sub() main.btnAbout.PerformClick())
-            Assert.Equal("关于 TRENDCHIP Management Tool", ExpectBox("v" & Application.ProductVersion))
+            Assert.Equal("关于 TRENDCHIP Management Tool", ExpectBox("程序 v1.0.0" & vbCr))
         End Using
     End Sub
 
