@@ -60,13 +60,13 @@ Public Class frmTelnet
         Dim Buffer As Byte()
         Buffer = New [Byte](1024) {}
         Try
-            Me.Enabled = False
+            onFormThread(Sub() Me.Enabled = False)
             setPrompt("正在连接到 " & routerIP & " ..." & vbCrLf)
             logSocket.Connect(ipEndPoint)
             ' if we did not get connection -> socket Connected is false...
 
             If Not logSocket.Connected Then
-                MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误")
+                onFormThread(Sub() MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误"))
                 logSocket.Close()
                 Exit Sub
             End If
@@ -103,21 +103,21 @@ Public Class frmTelnet
 
                 ElseIf reply.IndexOf("Password:") > 0 Then
                     setPrompt(txtPrompt.Text & "登陆失败！" & vbCrLf)
-                    MsgBox("登陆失败，请检查modem登陆账号与密码！", vbExclamation + vbOKOnly, "错误")
+                    onFormThread(Sub() MsgBox("登陆失败，请检查modem登陆账号与密码！", vbExclamation + vbOKOnly, "错误"))
                     logSocket.Close()
-                    btnFinish.Text = "退出(&X)"
-                    btnFinish.Enabled = True
+                    onFormThread(Sub() btnFinish.Text = "退出(&X)")
+                    onFormThread(Sub() btnFinish.Enabled = True)
 
                     Exit Sub
 
                 Else
                     ' Only the first 32 bytes of the reply are shown.
-                    MsgBox("未知错误！" & vbCr & "错误信息：" & vbCr & vbCr & _
-                        System.Text.Encoding.ASCII.GetString(Buffer, 0, 32), vbExclamation + vbOKOnly, "错误")
+                    onFormThread(Sub() MsgBox("未知错误！" & vbCr & "错误信息：" & vbCr & vbCr & _
+                        System.Text.Encoding.ASCII.GetString(Buffer, 0, 32), vbExclamation + vbOKOnly, "错误"))
 
                     logSocket.Close()
-                    btnFinish.Text = "退出(&X)"
-                    btnFinish.Enabled = True
+                    onFormThread(Sub() btnFinish.Text = "退出(&X)")
+                    onFormThread(Sub() btnFinish.Enabled = True)
 
                     Exit Sub
 
@@ -125,7 +125,7 @@ Public Class frmTelnet
 
 
             Else
-                MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误")
+                onFormThread(Sub() MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误"))
 
                 Exit Sub
 
@@ -154,11 +154,11 @@ Public Class frmTelnet
                 Else
                     Sleep(500)
                 End If
-                setting()
+                onFormThread(AddressOf setting)
                 ' wait a second
 
                 Sleep(500)
-                setting()
+                onFormThread(AddressOf setting)
                 ' get what the device returned
                 logSocket.Receive(Buffer, Buffer.Length, System.Net.Sockets.SocketFlags.None)
                 ' read the reply into a string
@@ -209,32 +209,38 @@ Public Class frmTelnet
             setPrompt(txtPrompt.Text & "已关闭连接。" & vbCrLf)
 
             Shell("arp -d", AppWinStyle.Hide)
-            MsgBox("恭喜！成功修改Modem设置！", vbOKOnly, "提醒")
-            btnFinish.Enabled = True
+            onFormThread(Sub() MsgBox("恭喜！成功修改Modem设置！", vbOKOnly, "提醒"))
+            onFormThread(Sub() btnFinish.Enabled = True)
 
 
         Catch ex As Exception
-            MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误")
-            btnFinish.Text = "退出(&X)"
-            btnFinish.Enabled = True
+            onFormThread(Sub() MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误"))
+            onFormThread(Sub() btnFinish.Text = "退出(&X)")
+            onFormThread(Sub() btnFinish.Enabled = True)
 
         Finally
             ' Runs on every path, including the early Exit Sub returns.
             logSocket.Close()
-            Me.Enabled = True
+            onFormThread(Sub() Me.Enabled = True)
 
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Sets the console text on the form's own thread, as Windows does when setModem's thread sets it;
-    ''' under Mono the text would otherwise change while the form draws it.
-    ''' </summary>
+    ''' <summary>Sets the console text on the form's own thread.</summary>
     Private Sub setPrompt(ByVal text As String)
-        If txtPrompt.InvokeRequired Then
-            txtPrompt.Invoke(New Action(Of String)(AddressOf setPrompt), text)
+        onFormThread(Sub() txtPrompt.Text = text)
+    End Sub
+
+    ''' <summary>
+    ''' Runs what setModem's thread does to the form, its boxes included, on the form's own thread.
+    ''' Under Mono the form and its boxes are not safe to use from another thread: the text changed
+    ''' while the form drew it, and a box made on that thread crashed Xlib.
+    ''' </summary>
+    Private Sub onFormThread(ByVal action As MethodInvoker)
+        If InvokeRequired Then
+            Invoke(action)
         Else
-            txtPrompt.Text = text
+            action()
         End If
     End Sub
 

@@ -62,9 +62,9 @@ Public Class TelnetTests
         Return CType(GetType(frmTelnet).GetField("mySetting", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(t), ArrayList).Cast(Of String)().ToList()
     End Function
 
-    ''' <summary>Presses Finish once the set-up has ended and enabled it.</summary>
+    ''' <summary>Presses Finish once the set-up has ended and enabled it and the form.</summary>
     Private Shared Sub PressFinish(ByVal t As frmTelnet)
-        WaitFor(Function() t.btnFinish.Enabled)
+        WaitFor(Function() t.btnFinish.Enabled AndAlso t.Enabled)
         Act(Sub() t.btnFinish.PerformClick())
     End Sub
 
