@@ -25,7 +25,7 @@ Public Class frmTelnet
     ''' </summary>
     Dim Thread1 As New System.Threading.Thread(AddressOf setModem)
     
-    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
     ''' <summary>
     ''' Starts setModem once the form is shown: under Mono, Show handles waiting messages, and a box

@@ -1,8 +1,8 @@
 /* Stand-in for the one Windows kernel32 call the program makes (frmTelnet's Declare Sub Sleep),
-   so that Mono finds libkernel32.so beside TCManager.exe. VB's Long is 64-bit. */
+   so that Mono finds libkernel32.so beside TCManager.exe. It takes a DWORD, as Windows' does. */
 #include <time.h>
 
-void Sleep(long long ms)
+void Sleep(unsigned int ms)
 {
     struct timespec t;
     t.tv_sec = ms / 1000;
