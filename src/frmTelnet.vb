@@ -84,7 +84,7 @@ Public Class frmTelnet
             reply = System.Text.Encoding.ASCII.GetString(Buffer, 0, 1024)
 
             ' Login goes on only if the greeting holds the password prompt.
-            If reply.IndexOf("Password:") > 0 Then
+            If reply.IndexOf("Password:") >= 0 Then
                 ' did it ask us for password?..
 
                 ' ok, we got the login request, reply with password
@@ -101,11 +101,11 @@ Public Class frmTelnet
                 ' read the reply into a string
                 reply = System.Text.Encoding.ASCII.GetString(Buffer, 0, 1024)
 
-                If reply.IndexOf("Copyright") > 0 Then
+                If reply.IndexOf("Copyright") >= 0 Then
                     ' success!
                     setPrompt(txtPrompt.Text & "登陆成功！" & vbCrLf)
 
-                ElseIf reply.IndexOf("Password:") > 0 Then
+                ElseIf reply.IndexOf("Password:") >= 0 Then
                     setPrompt(txtPrompt.Text & "登陆失败！" & vbCrLf)
                     onFormThread(Sub() MsgBox("登陆失败，请检查modem登陆账号与密码！", vbExclamation + vbOKOnly, "错误"))
                     logSocket.Close()
@@ -130,6 +130,8 @@ Public Class frmTelnet
 
             Else
                 onFormThread(Sub() MsgBox("Modem没有响应，请检查设置！", vbExclamation + vbOKOnly, "错误"))
+                onFormThread(Sub() btnFinish.Text = "退出(&X)")
+                onFormThread(Sub() btnFinish.Enabled = True)
 
                 Exit Sub
 
@@ -170,7 +172,7 @@ Public Class frmTelnet
                     reply = System.Text.Encoding.ASCII.GetString(Buffer, 0, 1024)
 
                     ' A mismatch is only reported; the remaining commands are still sent.
-                    If reply.IndexOf(pause) <= 0 Then
+                    If reply.IndexOf(pause) < 0 Then
                         setPrompt(txtPrompt.Text & "项目设置失败！" & vbCrLf)
                     End If
 
@@ -202,7 +204,7 @@ Public Class frmTelnet
                 ' read the reply into a string
                 reply = System.Text.Encoding.ASCII.GetString(Buffer, 0, 1024)
 
-                If reply.IndexOf(">") > 0 Then
+                If reply.IndexOf(">") >= 0 Then
                     logSocket.Send(System.Text.Encoding.ASCII.GetBytes(command & vbCrLf))
                     setPrompt(txtPrompt.Text & "正在重启Modem，请稍等……" & vbCrLf)
                 End If
