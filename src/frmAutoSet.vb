@@ -165,7 +165,8 @@ Public Class frmAutoSet
 
     Private Function checkDetail() As Boolean
         If txtLoginUser.Text <> "" And txtLoginPass.Text <> "" Then
-            If txtIP1.Text <> "" And txtIP2.Text <> "" And txtIP3.Text <> "" And txtIP4.Text <> "" Then
+            If txtIP1.Text <> "" And txtIP2.Text <> "" And txtIP3.Text <> "" And txtIP4.Text <> "" And _
+                Not txtIP1.Text & txtIP2.Text & txtIP3.Text & txtIP4.Text Like "*[!0-9]*" Then
                 If Convert.ToInt16(txtIP1.Text) >= 1 And Convert.ToInt32(txtIP1.Text) <= 254 Then
                     If Convert.ToInt32(txtIP2.Text) >= 0 And Convert.ToInt32(txtIP2.Text) <= 254 Then
                         If Convert.ToInt32(txtIP3.Text) >= 0 And Convert.ToInt32(txtIP3.Text) <= 254 Then
@@ -373,6 +374,8 @@ Public Class frmAutoSet
     Private Sub btnFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinish.Click
         If rbMonthly.Checked = False And rbHourly.Checked = False Then
             MsgBox("请先选择上网类型。", MsgBoxStyle.OKOnly, "提示")
+        ElseIf rbHourly.Checked = True And txtIdletime.Text = "" Then
+            MsgBox("只能输入大于0，小于65535的整数。", MsgBoxStyle.OKOnly, "提示")
         Else
             setProfile()
             Dim f As New frmTelnet(myProfile)

@@ -67,6 +67,9 @@ Public Class WizardTests
             w.txtIP1.Text = "0"
             Act(Sub() w.btnNext.PerformClick())
             ExpectBox("无效IP地址。")
+            w.txtIP1.Text = "abc"
+            Act(Sub() w.btnNext.PerformClick())
+            ExpectBox("无效IP地址。")
             Assert.True(w.Panel1.Visible)
             w.txtIP1.Text = "127"
             Act(Sub() w.btnNext.PerformClick())
@@ -83,6 +86,10 @@ Public Class WizardTests
             Act(Sub() w.btnNext.PerformClick())
             Act(Sub() w.btnFinish.PerformClick())
             ExpectBox("请先选择上网类型。")
+            w.rbHourly.Checked = True
+            w.txtIdletime.Text = ""
+            Act(Sub() w.btnFinish.PerformClick())
+            ExpectBox("只能输入大于0，小于65535的整数。")
             Assert.True(w.Visible)
             CloseWizard(w)
         End Using
