@@ -61,7 +61,7 @@ Public Class frmAutoSet
     End Sub
 
     'Check Username.
-    Private Function validChar(ByRef e As KeyPressEventArgs) As KeyPressEventArgs
+    Private Sub validChar(ByRef e As KeyPressEventArgs)
         ' Accepts digits, ASCII letters, '@', '.' and Backspace. Any other key is swallowed by
         ' setting Handled.
         If Not (e.KeyChar >= "0" And e.KeyChar <= "9" Or _
@@ -72,7 +72,7 @@ Public Class frmAutoSet
             MsgBox("只能输入字母或数字。（包含'@'和'.'）", MsgBoxStyle.OKOnly, "提示")
             e.Handled = True
         End If
-    End Function
+    End Sub
 
     Private Sub txtLoginUser_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLoginUser.KeyPress
         validChar(e)
