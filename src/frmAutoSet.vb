@@ -218,10 +218,9 @@ Public Class frmAutoSet
     ''' rest of the page switch.
     ''' </summary>
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
-        Dim modem As Boolean = True
-        ' Select Case True: the first panel whose Enabled is True decides the step. The
+        ' The first panel whose Enabled is True decides the step. The
         ' EnabledChanged handlers keep exactly one panel enabled, so only one case matches.
-        Select Case modem
+        Select Case True
             Case Panel1.Enabled  'Modem Login Account
                 If checkDetail() Then
                     Panel2.Enabled = True
@@ -252,8 +251,7 @@ Public Class frmAutoSet
     ''' btnBack is the CancelButton.
     ''' </summary>
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
-        Dim modem As Boolean = True
-        Select Case modem
+        Select Case True
             Case Panel1.Enabled
                 btnBack.Enabled = False
             Case Panel2.Enabled
