@@ -18,7 +18,7 @@ Public Class frmTC_Manager
             "并确认电脑IP和ModemIP在同一网段内。", MsgBoxStyle.Information, _
             "PPPoE智能设置向导")
         Dim AutoSet As New frmAutoSet
-        AutoSet.Owner = CType(Me, Form)
+        AutoSet.Owner = Me
         ' The wizard is shown modeless, so disabling this form is what blocks input here while it
         ' is open. Nothing in this class re-enables the form.
         Me.Enabled = False
