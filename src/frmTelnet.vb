@@ -31,7 +31,7 @@ Public Class frmTelnet
     ''' Starts setModem once the form is shown: under Mono, Show handles waiting messages, and a box
     ''' that setModem asked for then opened inside it.
     ''' </summary>
-    Private Sub frmTelnet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmTelnet_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         ' Finish stays disabled until setModem ends, whether it succeeds or fails.
         btnFinish.Enabled = False
