@@ -2,10 +2,10 @@ Public Class frmAutoSet
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' txtIP is filled only by checkDetail, so setProfile depends on that check having passed.
+    ''' modemIP is filled only by checkDetail, so setProfile depends on that check having passed.
     ''' </summary>
     Dim myProfile As PROFILE
-    Dim txtIP As String
+    Dim modemIP As String
 
 #Region " Windows 窗体设计器生成的代码 "
     Public Sub New()
@@ -171,8 +171,8 @@ Public Class frmAutoSet
                     If Convert.ToInt32(txtIP2.Text) >= 0 And Convert.ToInt32(txtIP2.Text) <= 254 Then
                         If Convert.ToInt32(txtIP3.Text) >= 0 And Convert.ToInt32(txtIP3.Text) <= 254 Then
                             If Convert.ToInt32(txtIP4.Text) >= 1 And Convert.ToInt32(txtIP4.Text) <= 254 Then
-                                txtIP = txtIP1.Text & "." & txtIP2.Text & "." & txtIP3.Text & "." & txtIP4.Text
-                                If txtIP <> "" Then
+                                modemIP = txtIP1.Text & "." & txtIP2.Text & "." & txtIP3.Text & "." & txtIP4.Text
+                                If modemIP <> "" Then
                                     Return True
                                 Else
                                     MsgBox("无效IP地址。 eg. 192.168.1.1", MsgBoxStyle.OKOnly, "错误")
@@ -406,7 +406,7 @@ Public Class frmAutoSet
             myProfile.setWANConnection(0, True)
         End If
         myProfile.blockSNMP()
-        myProfile.setDHCPserver(txtIP, "255.255.255.0")
+        myProfile.setDHCPserver(modemIP, "255.255.255.0")
         ' Reboot is the last call made on the profile.
         myProfile.reboot()
     End Sub
