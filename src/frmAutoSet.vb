@@ -218,8 +218,8 @@ Public Class frmAutoSet
     ''' rest of the page switch.
     ''' </summary>
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
-        ' The first panel whose Enabled is True decides the step. The
-        ' EnabledChanged handlers keep exactly one panel enabled, so only one case matches.
+        ' The first panel whose Enabled is True decides the step. The EnabledChanged handlers keep
+        ' exactly one panel enabled, so only one case matches.
         Select Case True
             Case Panel1.Enabled  'Modem Login Account
                 If checkDetail() Then
